@@ -201,10 +201,6 @@ Public Class frmMain
 
     End Sub
 
-    Private Sub chkMuteSystemSound_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        SaveCheckBoxSettings()
-    End Sub
-
     Private Sub btnUpdateHotKeys_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         RegisterHotKeySettings()
     End Sub

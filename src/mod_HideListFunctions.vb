@@ -92,7 +92,7 @@ Module mod_HideListFunctions
 
             current.SubItems.Item(3).Text = IsProgramHidden(current.Tag)
 
-            pathsplit = Strings.Right(current.Tag, Len(current.Tag) - InStrRev(current.Tag, "\"))
+            pathsplit = Strings.Right(current.Tag, Len(current.Tag) - InStrRev(current.Tag, IO.Path.DirectorySeparatorChar))
 
             ' Removes the 4-character extension to match process names, e.g. "C:\Apps\Foo.exe"
             ' becomes "Foo".
@@ -145,7 +145,7 @@ Module mod_HideListFunctions
 
         'This function tests if a path is an exe and tests if that exe is running
 
-        Dim ExeName As String = Right(spath, Len(spath) - InStrRev(spath, "\"))
+        Dim ExeName As String = Right(spath, Len(spath) - InStrRev(spath, IO.Path.DirectorySeparatorChar))
 
         ' Process.ProcessName has no extension, so ".exe" is removed before comparing.
         ExeName = Mid(ExeName, 1, Len(ExeName) - 4)
@@ -164,7 +164,7 @@ Module mod_HideListFunctions
     Public Function IsProgramHidden(ByVal spath As String)
 
         'For this, I'm going to use another classic VB6 trick
-        Dim ExeName As String = Right(spath, Len(spath) - InStrRev(spath, "\"))
+        Dim ExeName As String = Right(spath, Len(spath) - InStrRev(spath, IO.Path.DirectorySeparatorChar))
 
         ExeName = Mid(ExeName, 1, Len(ExeName) - 4)
 
@@ -311,7 +311,7 @@ Module mod_HideListFunctions
 
         ' Keeps the file name only, e.g. "C:\Apps\Foo.exe" becomes "Foo" when the extension is
         ' stripped.
-        path = Strings.Mid(path, InStrRev(path, "\") + 1)
+        path = Strings.Mid(path, InStrRev(path, IO.Path.DirectorySeparatorChar) + 1)
 
         If StripExtension = True Then
             path = Strings.Replace(path, ".exe", Nothing)
