@@ -268,7 +268,7 @@ Public Class frmMain
         CMsgbox("Privacy Keys Pro - Online Help", False, False, True, "You will now be forwarded to our Step By Step page at support.example/stepbystep")
         If MsgboxResponse = "OK" Then
             Dim wurlToGo As String = strWebSupportURL
-            System.Diagnostics.Process.Start(wurlToGo)
+            OpenWebPage(wurlToGo)
         End If
 
     End Sub

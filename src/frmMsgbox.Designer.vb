@@ -34,14 +34,14 @@ Partial Class frmMsgbox
         Me.lblMessage.ForeColor = System.Drawing.Color.White
         Me.lblMessage.Location = New System.Drawing.Point(12, 12)
         Me.lblMessage.Name = "lblMessage"
-        Me.lblMessage.Size = New System.Drawing.Size(410, 70)
+        Me.lblMessage.Size = New System.Drawing.Size(410, 52)
         Me.lblMessage.TabIndex = 0
         '
         'btnYes
         '
         Me.btnYes.Font = New System.Drawing.Font("Calibri", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.btnYes.ForeColor = System.Drawing.Color.White
-        Me.btnYes.Location = New System.Drawing.Point(185, 92)
+        Me.btnYes.Location = New System.Drawing.Point(185, 70)
         Me.btnYes.Name = "btnYes"
         Me.btnYes.Size = New System.Drawing.Size(75, 25)
         Me.btnYes.TabIndex = 1
@@ -51,7 +51,7 @@ Partial Class frmMsgbox
         '
         Me.btnNo.Font = New System.Drawing.Font("Calibri", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.btnNo.ForeColor = System.Drawing.Color.White
-        Me.btnNo.Location = New System.Drawing.Point(266, 92)
+        Me.btnNo.Location = New System.Drawing.Point(266, 70)
         Me.btnNo.Name = "btnNo"
         Me.btnNo.Size = New System.Drawing.Size(75, 25)
         Me.btnNo.TabIndex = 2
@@ -61,7 +61,7 @@ Partial Class frmMsgbox
         '
         Me.btnOK.Font = New System.Drawing.Font("Calibri", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.btnOK.ForeColor = System.Drawing.Color.White
-        Me.btnOK.Location = New System.Drawing.Point(347, 92)
+        Me.btnOK.Location = New System.Drawing.Point(347, 70)
         Me.btnOK.Name = "btnOK"
         Me.btnOK.Size = New System.Drawing.Size(75, 25)
         Me.btnOK.TabIndex = 3

@@ -120,7 +120,7 @@ Public Class frmSplash
         CMsgbox("Privacy Keys Pro - Online Purchase", False, False, True, "You will now be forwarded to our Purchase Page at shop.example/buyitnow")
         If MsgboxResponse = "OK" Then
             Dim strWeb As String = strWebPurchaseURL
-            Process.Start(strWeb)
+            OpenWebPage(strWeb)
         End If
 
     End Sub

@@ -44,6 +44,16 @@ Module mod_main
 
     End Sub
 
+    Public Sub OpenWebPage(ByVal WebAddress As String)
+        Try
+            Process.Start(WebAddress)
+        Catch ex As System.ComponentModel.Win32Exception
+            ' Mono's shell execute fails for a web address instead of handing it to the desktop's
+            ' opener, so it is handed to xdg-open here.
+            Process.Start("xdg-open", WebAddress)
+        End Try
+    End Sub
+
     Public Sub SaveCheckBoxSettings()
         My.Settings.Save()
     End Sub
