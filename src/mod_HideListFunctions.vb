@@ -76,10 +76,6 @@ Module mod_HideListFunctions
 
     Sub RefreshMyList()
 
-        ' With an empty hide list this returns before either collection below is rebuilt.
-        If frmMain.lvMyList.Items.Count = 0 Then Exit Sub
-
-
         Dim current As ListViewItem
         Dim pathsplit As String
 
