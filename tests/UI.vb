@@ -107,11 +107,21 @@ Module UI
         answer.Start()
     End Sub
 
+    Public Function Launch(ByVal info As ProcessStartInfo) As Process
+        Started.Add(Process.Start(info))
+        Return Started.Last
+    End Function
+
+    Public Sub StartTray()
+        Launch(New ProcessStartInfo("trayer", "--edge top --align left --widthtype pixel --width 32 --heighttype pixel --height 32"))
+        WaitUntil(Function() Xdotool("search --name ""^panel$""") = 0, "the tray is up")
+    End Sub
+
     ' An X program copied to NAME.exe runs as process NAME, in a window titled NAME.
     Public Function StartXProgram(ByVal name As String) As String
         Dim exe As String = MakeExe(name)
         File.Copy("/usr/bin/xclock", exe, True)
-        Started.Add(Process.Start(exe, "-title " & name & " -geometry 120x120+900+10"))
+        Launch(New ProcessStartInfo(exe, "-title " & name & " -geometry 120x120+900+10"))
         WaitUntil(Function() IsShown(name), name & " shows its window")
         Return exe
     End Function
