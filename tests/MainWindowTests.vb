@@ -63,7 +63,7 @@ Public Class MainWindowTests
     Public Sub TrayRestoresTheMinimisedWindowAndExitAnsweredNoKeepsTheProgram()
         Run(Sub()
                 ' Minimising is a window manager's work, and the icon sits in a tray at the top left.
-                Launch(New ProcessStartInfo("openbox"))
+                StartWindowManager()
                 StartTray()
                 Dim main As frmMain = Forms.frmMain
                 main.Show()
@@ -115,9 +115,9 @@ Public Class MainWindowTests
                 Xdotool("mousemove 70 50 click 1")
                 WaitUntil(Function() IsShown("Close Privacy Keys Pro"), "Exit asks first")
                 ClickInWindow("Close Privacy Keys Pro", New frmMsgbox().btnYes)
-                WaitUntil(Function() program.HasExited, "the program ends")
-                Assert.True(IsShown("ExitClock"))
-                Assert.Contains("Sound unmuted", output)
+                WaitUntil(Function() IsShown("ExitClock") And output.Contains("Sound unmuted"), "the hidden program is shown and the sound unmuted")
+                ' Mono's shutdown may wait 40 seconds for its finalizer thread.
+                WaitUntil(Function() program.HasExited, "the program ends", 60)
                 Assert.Contains("<value>" & clock & "</value>", File.ReadAllText(config))
             End Sub)
     End Sub

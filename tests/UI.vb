@@ -37,7 +37,11 @@ Module UI
                                  End Sub)
         worker.SetApartmentState(ApartmentState.STA)
         worker.Start()
-        worker.Join()
+        If Not worker.Join(TimeSpan.FromSeconds(150)) Then
+            worker.Abort()
+            worker.Join(TimeSpan.FromSeconds(10))
+            Throw New TimeoutException("The test did not finish, perhaps stuck in a message box.")
+        End If
         If failure IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(failure).Throw()
     End Sub
 
@@ -52,7 +56,8 @@ Module UI
             window.Dispose()
         Next
         For Each program In Started
-            If Not program.HasExited Then program.Kill()
+            If Not program.HasExited Then Process.Start("kill", program.Id.ToString).WaitForExit()
+            program.WaitForExit(5000)
         Next
         Started.Clear()
         PanicMode = False
@@ -63,8 +68,8 @@ Module UI
         If File.Exists(StampFile) Then File.Delete(StampFile)
     End Sub
 
-    Public Sub WaitUntil(ByVal condition As Func(Of Boolean), ByVal what As String)
-        Dim deadline As Date = Now.AddSeconds(15)
+    Public Sub WaitUntil(ByVal condition As Func(Of Boolean), ByVal what As String, Optional ByVal seconds As Integer = 15)
+        Dim deadline As Date = Now.AddSeconds(seconds)
         Do Until condition()
             Assert.True(Now < deadline, "Timed out waiting until " & what)
             Application.DoEvents()
@@ -73,12 +78,21 @@ Module UI
     End Sub
 
     Public Function Xdotool(ByVal arguments As String) As Integer
-        Using tool As Process = Process.Start(New ProcessStartInfo("xdotool", arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True})
-            tool.StandardOutput.ReadToEnd()
-            tool.WaitForExit()
-            Return tool.ExitCode
+        Return Tool("xdotool", arguments).ExitCode
+    End Function
+
+    Private Function Tool(ByVal program As String, ByVal arguments As String) As (ExitCode As Integer, Output As String)
+        Using running As Process = Process.Start(New ProcessStartInfo(program, arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            Dim output As String = running.StandardOutput.ReadToEnd()
+            running.WaitForExit()
+            Return (running.ExitCode, output)
         End Using
     End Function
+
+    Public Sub StartWindowManager()
+        Launch(New ProcessStartInfo("openbox"))
+        WaitUntil(Function() Tool("xprop", "-root _NET_SUPPORTING_WM_CHECK").Output.Contains("window id"), "the window manager is up")
+    End Sub
 
     Public Sub Press(ByVal keys As String)
         Xdotool("key " & keys)
