@@ -185,6 +185,7 @@ Module mod_HideListFunctions
 
         If frmMain.lvMyList.Items.Count = 0 Then
             My.Settings.MyHideList = Nothing
+            My.Settings.Save()
             Exit Sub
         End If
 

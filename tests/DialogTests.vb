@@ -25,6 +25,8 @@ Public Class DialogTests
                 AnswerMsgbox("Yes")
                 main.RemoveAllPrograms.PerformClick()
                 Assert.Equal(0, main.lvMyList.Items.Count)
+                My.Settings.Reload()
+                Assert.True(String.IsNullOrEmpty(My.Settings.MyHideList))
             End Sub)
     End Sub
 
