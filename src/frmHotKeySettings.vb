@@ -11,11 +11,8 @@ Public Class frmHotKeySettings
         cboHotKeyAddToShowList.Text = "+"
     End Sub
 
-    ' Under Mono a binding copies a new choice into its setting only when it is told to.
     Private Sub cboHotKey_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboHotKeyBossKey.SelectedIndexChanged, cboHotKeyBossKeyMod.SelectedIndexChanged, cboHotKeyAddToHideList.SelectedIndexChanged, cboHotKeyAddToHideListMod.SelectedIndexChanged, cboHotKeyAddToShowList.SelectedIndexChanged, cboHotKeyAddToShowListMod.SelectedIndexChanged
-        For Each settingBinding As Binding In CType(sender, ComboBox).DataBindings
-            settingBinding.WriteValue()
-        Next
+        WriteBoundSettings(sender)
     End Sub
 
     Private Sub btnUpdateHotKeys_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUpdateHotKeys.Click

@@ -3,10 +3,7 @@
 ''' </summary>
 Public Class frmSettings
     Private Sub chkMuteSystemSound_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkMuteSystemSound.CheckedChanged, chkMinimiseToSystemTray.CheckedChanged, chkBalloons.CheckedChanged, chkHideMySelf.CheckedChanged
-        ' The binding copies the new state into the setting only after this handler, so it is copied here first.
-        For Each settingBinding As Binding In CType(sender, CheckBox).DataBindings
-            settingBinding.WriteValue()
-        Next
+        WriteBoundSettings(sender)
         SaveCheckBoxSettings()
     End Sub
 

@@ -54,6 +54,14 @@ Module mod_main
         End Try
     End Sub
 
+    ' Under Mono a binding copies a control's new value into its setting only when it is told to,
+    ' and only after the control's own change handlers have run.
+    Public Sub WriteBoundSettings(ByVal boundControl As Control)
+        For Each settingBinding As Binding In boundControl.DataBindings
+            settingBinding.WriteValue()
+        Next
+    End Sub
+
     Public Sub SaveCheckBoxSettings()
         My.Settings.Save()
     End Sub
