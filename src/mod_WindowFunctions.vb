@@ -63,10 +63,10 @@ Module mod_WindowFunctions
     Private Function HideListedWindow(ByVal hWnd As IntPtr, ByVal lParam As IntPtr) As Boolean
 
         If IsWindowVisible(hWnd) Then
-            Dim ProcessName As String = GetProcessName(hWnd)
-            If ProcessesToHide.Contains(ProcessName) Then
+            Dim WindowProcess As Process = GetWindowProcess(hWnd)
+            If WindowProcess IsNot Nothing AndAlso ProcessesToHide.Contains(WindowProcess.ProcessName) Then
                 ShowWindow(hWnd, SW_HIDE)
-                HiddenHistory(hWnd) = ProcessName
+                HiddenHistory(hWnd) = WindowProcess.ProcessName
             End If
         End If
 
@@ -80,16 +80,12 @@ Module mod_WindowFunctions
             ShowWindow(hWnd, If(action = "Show", SW_SHOW, SW_HIDE))
         Next
 
-        RefreshMyList()
-
     End Sub
 
     Public Sub AddActiveApplication(ByVal listName As String)
 
         Dim hWnd As IntPtr = GetForegroundWindow()
-        Dim ProcessId As Integer
-        GetWindowThreadProcessId(hWnd, ProcessId)
-        Dim ActiveProcess As Process = Process.GetProcessById(ProcessId)
+        Dim ActiveProcess As Process = GetWindowProcess(hWnd)
 
         Select Case listName
             Case "MyHideList"
@@ -102,16 +98,16 @@ Module mod_WindowFunctions
 
     End Sub
 
-    Private Function GetProcessName(ByVal hWnd As IntPtr) As String
+    ' Nothing when the window's process has ended since the window was found.
+    Private Function GetWindowProcess(ByVal hWnd As IntPtr) As Process
 
         Dim ProcessId As Integer
         GetWindowThreadProcessId(hWnd, ProcessId)
 
         Try
-            Return Process.GetProcessById(ProcessId).ProcessName
+            Return Process.GetProcessById(ProcessId)
         Catch ex As ArgumentException
-            ' The process has ended since its window was listed.
-            Return ""
+            Return Nothing
         End Try
 
     End Function
