@@ -52,10 +52,18 @@ Public Class MainWindowTests
                               My.Settings.HotKeyBossKey, My.Settings.HotKeyAddToHideList, My.Settings.HotKeyAddToShowList})
 
                 keys.cboHotKeyBossKey.Text = "K"
+                keys.cboHotKeyAddToShowList.Text = "S"
                 ClickOn(keys.btnUpdateHotKeys)
                 WaitUntil(Function() keys.IsDisposed, "the window closes")
+                StartXProgram("KeyClock")
+                Focus("KeyClock")
+                ' The replaced key's numpad twin would act before the panic key that follows it.
+                Press("ctrl+alt+KP_Add")
                 Press("ctrl+alt+k")
                 WaitUntil(Function() PanicMode, "the new panic hotkey works")
+                Assert.Equal(0, Forms.frmMain.lvMyShowList.Items.Count)
+                Press("ctrl+alt+s")
+                WaitUntil(Function() Forms.frmMain.lvMyShowList.Items.Count = 1, "the new show list hotkey works")
             End Sub)
     End Sub
 
