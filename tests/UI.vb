@@ -89,9 +89,13 @@ Module UI
         End Using
     End Function
 
+    ' Openbox runs its startup command once it manages windows; the root window's mark of a
+    ' window manager comes earlier, and an earlier test's openbox leaves it behind.
     Public Sub StartWindowManager()
-        Launch(New ProcessStartInfo("openbox"))
-        WaitUntil(Function() Tool("xprop", "-root _NET_SUPPORTING_WM_CHECK").Output.Contains("window id"), "the window manager is up")
+        Dim ready As String = Path.Combine(Path.GetTempPath(), "bosskey-openbox-ready")
+        File.Delete(ready)
+        Launch(New ProcessStartInfo("openbox", "--startup ""touch " & ready & """"))
+        WaitUntil(Function() File.Exists(ready), "the window manager is up")
     End Sub
 
     Public Sub Press(ByVal keys As String)

@@ -3,6 +3,7 @@ Public Class WindowListTests
     <Fact>
     Public Sub PanicHotkeyHidesTheListedProgramAndASecondPressShowsIt()
         Run(Sub()
+                StartWindowManager()
                 Dim clock As String = StartXProgram("PanicClock")
                 Forms.frmMain.Show()
                 AddProgramToMyList(clock)
@@ -33,6 +34,7 @@ Public Class WindowListTests
     <Fact>
     Public Sub AddToShowListHotkeyAddsTheActiveWindowWhichPanicModeShowsAndThenHides()
         Run(Sub()
+                StartWindowManager()
                 StartXProgram("ShownClock")
                 Forms.frmMain.Show()
                 Focus("ShownClock")
@@ -51,6 +53,7 @@ Public Class WindowListTests
     <Fact>
     Public Sub AddToHideListHotkeyAddsTheActiveWindowsProgram()
         Run(Sub()
+                StartWindowManager()
                 Dim clock As String = StartXProgram("ActiveClock")
                 Forms.frmMain.Show()
                 Focus("ActiveClock")

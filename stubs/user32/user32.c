@@ -4,7 +4,10 @@
  * hotkeys are key grabs on the root window, and a pressed hotkey reaches the window that
  * registered it as WM_HOTKEY, posted the way Mono's Windows Forms takes posted messages
  * (a ClientMessage of type "_SWF_PostMessageAtom" sent to the form's Handle). Windows are the
- * X server's top-level windows (the children of the root window).
+ * applications' own top-level windows: under each child of the root window, the window that
+ * carries WM_STATE (a window manager sets it on each window it manages, inside a frame of its
+ * own), or, where no window manager runs, that child of the root window itself. Hiding a window
+ * withdraws it, so that a window manager lets go of it and its frame, and showing maps it again.
  */
 #include <X11/Xlib.h>
 #include <X11/Xutil.h>
@@ -29,6 +32,7 @@ struct hotkey { Window hwnd; int id, vk, used; KeyCode keycode; unsigned int mod
 
 static pthread_mutex_t lock = PTHREAD_MUTEX_INITIALIZER;
 static Display *dpy;
+static Atom wm_state;
 static struct hotkey hotkeys[MAX_HOTKEYS];
 static XErrorHandler previous_handler;
 static int request_failed;
@@ -94,6 +98,7 @@ static Display *display(void)
     if (!dpy && (dpy = XOpenDisplay(NULL))) {
         pthread_t thread;
         previous_handler = XSetErrorHandler(on_error);
+        wm_state = XInternAtom(dpy, "WM_STATE", False);
         pthread_create(&thread, NULL, listen_for_hotkeys, NULL);
         pthread_detach(thread);
     }
@@ -110,6 +115,40 @@ static int finish(int result)
     request_failed = 0;
     pthread_mutex_unlock(&lock);
     return result;
+}
+
+static int has_wm_state(Window w)
+{
+    Atom type = None;
+    int format;
+    unsigned long count, after;
+    unsigned char *data = NULL;
+    XGetWindowProperty(dpy, w, wm_state, 0, 0, False, AnyPropertyType, &type, &format, &count, &after, &data);
+    if (data)
+        XFree(data);
+    return type != None;
+}
+
+/* The window in the tree under w, w included, that carries WM_STATE, or None. */
+static Window managed_window(Window w)
+{
+    Window root, parent, *children = NULL, found = None;
+    unsigned int count = 0;
+    if (has_wm_state(w))
+        return w;
+    if (XQueryTree(dpy, w, &root, &parent, &children, &count))
+        for (unsigned int i = 0; i < count && !found; i++)
+            found = managed_window(children[i]);
+    if (children)
+        XFree(children);
+    return found;
+}
+
+/* The application's window for a child of the root window. */
+static Window application_window(Window top)
+{
+    Window managed = managed_window(top);
+    return managed ? managed : top;
 }
 
 static KeySym keysym_of(int vk)
@@ -188,7 +227,9 @@ int EnumWindows(WNDENUMPROC callback, void *lParam)
     if (!display())
         return 0;
     int ok = XQueryTree(dpy, DefaultRootWindow(dpy), &root, &parent, &children, &count);
-    pthread_mutex_unlock(&lock);
+    for (unsigned int i = 0; ok && i < count; i++)
+        children[i] = application_window(children[i]);
+    finish(0);
     if (!ok)
         return 0;
     /* The callback runs without the lock, so it may call back into this library. */
@@ -235,7 +276,7 @@ int ShowWindow(void *hwnd, int nCmdShow)
     if (!display())
         return 0;
     if (nCmdShow == SW_HIDE)
-        XUnmapWindow(dpy, (Window)hwnd);
+        XWithdrawWindow(dpy, (Window)hwnd, DefaultScreen(dpy));
     else
         XMapWindow(dpy, (Window)hwnd);
     finish(1);
@@ -252,12 +293,15 @@ void *GetForegroundWindow(void)
     XGetInputFocus(dpy, &focus, &revert);
     if (focus == None || focus == PointerRoot)
         focus = 0;
-    /* The focus may be a child window: the window that the user sees is its top-level. */
-    while (focus && XQueryTree(dpy, focus, &root, &parent, &children, &count)) {
+    /* The focus may be a child window, or a window manager's frame: the window that the user
+     * sees is the application's window that holds it. */
+    while (focus && !has_wm_state(focus) && XQueryTree(dpy, focus, &root, &parent, &children, &count)) {
         if (children)
             XFree(children);
-        if (parent == root)
+        if (parent == root) {
+            focus = application_window(focus);
             break;
+        }
         focus = parent;
     }
     finish(0);
