@@ -78,14 +78,10 @@ Module UI
     End Sub
 
     Public Function Xdotool(ByVal arguments As String) As Integer
-        Return Tool("xdotool", arguments).ExitCode
-    End Function
-
-    Private Function Tool(ByVal program As String, ByVal arguments As String) As (ExitCode As Integer, Output As String)
-        Using running As Process = Process.Start(New ProcessStartInfo(program, arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True})
-            Dim output As String = running.StandardOutput.ReadToEnd()
+        Using running As Process = Process.Start(New ProcessStartInfo("xdotool", arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            running.StandardOutput.ReadToEnd()
             running.WaitForExit()
-            Return (running.ExitCode, output)
+            Return running.ExitCode
         End Using
     End Function
 
