@@ -250,9 +250,7 @@ Module mod_HideListFunctions
             Dim folder As Shell32.Folder
             Dim item As Shell32.FolderItem
 
-            ' This is the class id of the Shell32.Shell object created here.
-            Dim g As New Guid("13709620-C279-11CE-A49E-444553540000")
-            shell = Activator.CreateInstance(Type.GetTypeFromCLSID(g))
+            shell = CreateObject("Shell.Application")
 
             LNKPath = Path.GetFullPath(LNKPath)
             folder = shell.NameSpace(Path.GetDirectoryName(LNKPath))

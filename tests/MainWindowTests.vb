@@ -1,5 +1,6 @@
 Imports System.IO
 Imports System.Reflection
+Imports System.Text
 
 Public Class MainWindowTests
 
@@ -22,17 +23,31 @@ Public Class MainWindowTests
                 Dim dropped As String = MakeExe("Dropped")
                 Dim text As String = Path.ChangeExtension(dropped, ".txt")
                 File.WriteAllText(text, "")
+                Dim broken As String = Path.ChangeExtension(dropped, ".lnk")
+                File.WriteAllText(broken, "no shell link")
+                ' A shell link: its header with HasLinkTargetIDList and HasLinkInfo, an ID list,
+                ' then LinkInfo whose local base path is the linked program.
+                Dim linked As String = MakeExe("Linked")
+                Dim shortcut As String = Path.ChangeExtension(linked, ".lnk")
+                Dim target As Byte() = Encoding.Default.GetBytes(linked & vbNullChar & vbNullChar)
+                Dim header(&H4B) As Byte
+                header(0) = &H4C : header(&H14) = 3
+                Dim linkInfo As New List(Of Byte)
+                For Each value As Integer In {&H1C + target.Length, &H1C, 1, 0, &H1C, 0, &H1B + target.Length}
+                    linkInfo.AddRange(BitConverter.GetBytes(value))
+                Next
+                File.WriteAllBytes(shortcut, header.Concat(New Byte() {2, 0, 0, 0}).Concat(linkInfo).Concat(target).ToArray())
                 Dim list As ListView = Forms.frmMain.lvMyList
                 Forms.frmMain.Show()
-                For Each droppedFile In {dropped, dropped, text}
+                For Each droppedFile In {dropped, dropped, text, broken, shortcut}
                     Dim files As New DataObject(DataFormats.FileDrop, New String() {droppedFile})
                     GetType(Control).GetMethod("OnDragDrop", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(list, {New DragEventArgs(files, 0, 0, 0, DragDropEffects.All, DragDropEffects.All)})
                 Next
-                Assert.Equal(1, list.Items.Count)
+                Assert.Equal(2, list.Items.Count)
 
                 My.Settings.Reload()
                 LoadSettingMyHideList()
-                Assert.Equal(dropped, list.Items.Cast(Of ListViewItem).Single().Tag)
+                Assert.Equal({dropped, linked}, list.Items.Cast(Of ListViewItem).Select(Function(row) row.Tag))
             End Sub)
     End Sub
 
