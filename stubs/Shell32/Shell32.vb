@@ -57,7 +57,7 @@ Public Class ShellFolder
 End Class
 
 Public Class ShellFolderItem
-    Implements FolderItem, ShellLinkObject
+    Implements FolderItem
 
     Private ReadOnly itemPath As String
 
@@ -71,17 +71,11 @@ Public Class ShellFolderItem
         End Get
     End Property
 
-    Public ReadOnly Property GetLink As Object Implements FolderItem.GetLink
-        Get
-            Return Me
-        End Get
-    End Property
-
     ' The item read as a shell link: the header (0x4C bytes, LinkFlags at 0x14), the target's ID
     ' list when HasLinkTargetIDList (0x1) is set, then LinkInfo when HasLinkInfo (0x2) is set. With
     ' VolumeIDAndLocalBasePath (0x1) in its flags, the target is the string at LocalBasePathOffset
     ' followed by the one at CommonPathSuffixOffset, both counted from the start of LinkInfo.
-    Public ReadOnly Property Target As FolderItem Implements ShellLinkObject.Target
+    Public ReadOnly Property GetLink As Object Implements FolderItem.GetLink
         Get
             Dim link As Byte() = File.ReadAllBytes(itemPath)
             If link.Length < &H4C OrElse BitConverter.ToInt32(link, 0) <> &H4C Then Throw New InvalidDataException(itemPath & " is no shell link")
@@ -89,12 +83,28 @@ Public Class ShellFolderItem
             Dim linkInfo As Integer = &H4C
             If (flags And &H1) <> 0 Then linkInfo += 2 + BitConverter.ToUInt16(link, linkInfo)
             If (flags And &H2) = 0 OrElse (BitConverter.ToInt32(link, linkInfo + 8) And &H1) = 0 Then Throw New InvalidDataException(itemPath & " holds no local path")
-            Return New ShellFolderItem(ReadString(link, linkInfo + BitConverter.ToInt32(link, linkInfo + &H10)) &
-                                       ReadString(link, linkInfo + BitConverter.ToInt32(link, linkInfo + &H18)))
+            Return New ShellLink(New ShellFolderItem(ReadString(link, linkInfo + BitConverter.ToInt32(link, linkInfo + &H10)) &
+                                                     ReadString(link, linkInfo + BitConverter.ToInt32(link, linkInfo + &H18))))
         End Get
     End Property
 
     Private Shared Function ReadString(ByVal link As Byte(), ByVal start As Integer) As String
         Return Encoding.Default.GetString(link, start, Array.IndexOf(link, CByte(0), start) - start)
     End Function
+End Class
+
+Public Class ShellLink
+    Implements ShellLinkObject
+
+    Private ReadOnly linkTarget As FolderItem
+
+    Public Sub New(ByVal linkTarget As FolderItem)
+        Me.linkTarget = linkTarget
+    End Sub
+
+    Public ReadOnly Property Target As FolderItem Implements ShellLinkObject.Target
+        Get
+            Return linkTarget
+        End Get
+    End Property
 End Class
