@@ -62,7 +62,7 @@ Public Class cls_Hotkey
         End Select
 
         '========================REGISTER LETTER AND NUMBER HOTKEY SET ==================================================
-        Dim asciiCode As Integer = Asc(triggerKey)
+        Dim asciiCode As Integer = If(Len(triggerKey) = 1, Asc(triggerKey), 0)
         If asciiCode >= 65 AndAlso asciiCode <= 90 Then
             RegisterHotKey(sourceForm.Handle, hotkeyID, ModReg, Asc(triggerKey.ToUpper))
         ElseIf asciiCode >= 48 AndAlso asciiCode <= 57 Then

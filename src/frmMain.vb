@@ -79,14 +79,14 @@ Public Class frmMain
 
                 ' Ids 1 and 11 both toggle panic mode. When already in panic mode, the hide list
                 ' is restored and the show list hidden again. Muting follows the checkbox as it is
-                ' at the moment of the key press.
+                ' at the moment of the key press; unmuting follows whether that press muted.
                 Case 1, 11
 
                     If PanicMode = True Then
                         MyHideList("Show")
                         MyShowList("Hide")
 
-                        If frmSettings.chkMuteSystemSound.Checked = True Then
+                        If WeMutedSound = True Then
                             UnMuteSystemSound()
                         End If
                     Else

@@ -147,9 +147,13 @@ Module mod_HideListFunctions
         ExeName = Mid(ExeName, 1, Len(ExeName) - 4)
 
         For Each myProc As Process In Process.GetProcesses()
-            If myProc.ProcessName = ExeName Then
-                Return "Running"
-            End If
+            Try
+                If myProc.ProcessName = ExeName Then
+                    Return "Running"
+                End If
+            Catch exExited As InvalidOperationException
+                ' A process that ended after the list was taken has no name left to compare.
+            End Try
         Next
 
 
@@ -165,9 +169,8 @@ Module mod_HideListFunctions
         ExeName = Mid(ExeName, 1, Len(ExeName) - 4)
 
         For Each item In HiddenHistory
-            ' This is a substring match, so any history entry containing the name counts as
-            ' hidden.
-            If InStr(item.ToString, ExeName) > 0 Then
+            ' Each history entry holds the process name of a window that was hidden.
+            If item.Value = ExeName Then
                 Return "Hidden"
             End If
         Next

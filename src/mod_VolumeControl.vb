@@ -9,10 +9,11 @@ Module mod_VolumeControl
         ' picked up.
         Dim device As MMDevice = DevEmr.GetDefaultAudioEndpoint(EDataFlow.eRender, ERole.eMultimedia)
 
-        device.AudioEndpointVolume.Mute = True
+        ' Records whether this module set mute, so a user's own mute is not undone later.
+        ' UnMuteSystemSound clears it.
+        WeMutedSound = Not device.AudioEndpointVolume.Mute
 
-        ' Records that this module set mute. UnMuteSystemSound clears it.
-        WeMutedSound = True
+        device.AudioEndpointVolume.Mute = True
     End Sub
 
     Public Sub UnMuteSystemSound()

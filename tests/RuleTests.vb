@@ -24,4 +24,18 @@ Public Class RuleTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub NamedTriggerKeyLeavesTheLetterItBeginsWithFree()
+        Run(Sub()
+                My.Settings.HotKeyBossKey = "Enter"
+                Forms.frmMain.Show()
+                Press("ctrl+alt+e")
+                Dim handled As Date = Now.AddSeconds(1)
+                WaitUntil(Function() Now > handled, "CTRL+ALT+E has had time to arrive")
+                Assert.False(PanicMode, "CTRL+ALT+E started panic mode")
+                Press("ctrl+alt+Return")
+                WaitUntil(Function() PanicMode, "ctrl+alt+Return starts panic mode")
+            End Sub)
+    End Sub
+
 End Class

@@ -16,6 +16,14 @@ Public Class WindowListTests
                 Press("ctrl+alt+h")
                 WaitUntil(Function() IsShown("PanicClock"), "the listed program's window is shown again")
                 Assert.Equal("Not Hidden", row.SubItems(3).Text)
+
+                ' Programs that end while the list is refreshed leave the refresh going.
+                AddProgramToMyList(MakeExe("IdleClock"))
+                Launch(New ProcessStartInfo("sh", "-c ""while :; do /bin/true; done"""))
+                For refresh As Integer = 1 To 50
+                    RefreshMyList()
+                Next
+                Assert.Equal("Not Running", Forms.frmMain.lvMyList.Items(1).SubItems(2).Text)
             End Sub)
     End Sub
 
