@@ -71,7 +71,7 @@ Public Class cls_Hotkey
 
     End Sub
 
-    Public Shared Sub unregisterHotkeys(ByRef sourceForm As Form, ByVal hotkeyID As Integer)
+    Public Shared Sub UnregisterAHotkey(ByRef sourceForm As Form, ByVal hotkeyID As Integer)
         UnregisterHotKey(sourceForm.Handle, hotkeyID)
     End Sub
 

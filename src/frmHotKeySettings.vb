@@ -15,7 +15,7 @@ Public Class frmHotKeySettings
         WriteBoundSettings(sender)
     End Sub
 
-    Private Sub btnUpdateHotKeys_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUpdateHotKeys.Click
+    Private Sub btnUpdateHotKeys_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUpdateHotKeys.Click
         Call RegisterHotKeySettings()
         Me.Close()
     End Sub

@@ -33,9 +33,9 @@ Public Class frmMain
 
         ' Hotkeys are unregistered first, so a key press cannot re-hide windows while they are
         ' being restored.
-        cls_Hotkey.unregisterHotkeys(Me, 1)
-        cls_Hotkey.unregisterHotkeys(Me, 2)
-        cls_Hotkey.unregisterHotkeys(Me, 3)
+        cls_Hotkey.UnregisterAHotkey(Me, 1)
+        cls_Hotkey.UnregisterAHotkey(Me, 2)
+        cls_Hotkey.UnregisterAHotkey(Me, 3)
 
         ' Both lists are shown before exit, so no window stays hidden after the process ends.
         MyHideList("Show")

@@ -4,10 +4,10 @@ Module mod_VolumeControl
 
     Public Sub MuteSystemSound()
 
-        Dim DevEmr As New MMDeviceEnumerator
+        Dim DeviceEnumerator As New MMDeviceEnumerator
         ' The default render device is fetched on every call, so a change of output device is
         ' picked up.
-        Dim device As MMDevice = DevEmr.GetDefaultAudioEndpoint(EDataFlow.eRender, ERole.eMultimedia)
+        Dim device As MMDevice = DeviceEnumerator.GetDefaultAudioEndpoint(EDataFlow.eRender, ERole.eMultimedia)
 
         ' Records whether this module set mute, so a user's own mute is not undone later.
         ' UnMuteSystemSound clears it.
@@ -18,8 +18,8 @@ Module mod_VolumeControl
 
     Public Sub UnMuteSystemSound()
 
-        Dim DevEmr As New MMDeviceEnumerator
-        Dim device As MMDevice = DevEmr.GetDefaultAudioEndpoint(EDataFlow.eRender, ERole.eMultimedia)
+        Dim DeviceEnumerator As New MMDeviceEnumerator
+        Dim device As MMDevice = DeviceEnumerator.GetDefaultAudioEndpoint(EDataFlow.eRender, ERole.eMultimedia)
 
         device.AudioEndpointVolume.Mute = False
 

@@ -70,17 +70,17 @@ Module mod_main
 
         ' Ids 1 to 3, and their numpad and special key twins 11 to 13, are released first so they
         ' can be registered again with the new key choices.
-        cls_Hotkey.unregisterHotkeys(frmMain, 1)
+        cls_Hotkey.UnregisterAHotkey(frmMain, 1)
 
-        cls_Hotkey.unregisterHotkeys(frmMain, 2)
+        cls_Hotkey.UnregisterAHotkey(frmMain, 2)
 
-        cls_Hotkey.unregisterHotkeys(frmMain, 3)
+        cls_Hotkey.UnregisterAHotkey(frmMain, 3)
 
-        cls_Hotkey.unregisterHotkeys(frmMain, 11)
+        cls_Hotkey.UnregisterAHotkey(frmMain, 11)
 
-        cls_Hotkey.unregisterHotkeys(frmMain, 12)
+        cls_Hotkey.UnregisterAHotkey(frmMain, 12)
 
-        cls_Hotkey.unregisterHotkeys(frmMain, 13)
+        cls_Hotkey.UnregisterAHotkey(frmMain, 13)
 
         cls_Hotkey.RegisterAHotkey(frmMain, 1, frmHotKeySettings.cboHotKeyBossKey.Text, frmHotKeySettings.cboHotKeyBossKeyMod.Text)
 

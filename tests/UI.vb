@@ -50,7 +50,7 @@ Module UI
         For Each window As Form In Application.OpenForms.Cast(Of Form).ToList()
             If TypeOf window Is frmMain Then
                 For Each hotkeyID In {1, 2, 3, 11, 12, 13}
-                    cls_Hotkey.unregisterHotkeys(window, hotkeyID)
+                    cls_Hotkey.UnregisterAHotkey(window, hotkeyID)
                 Next
             End If
             window.Dispose()
