@@ -38,27 +38,27 @@ Public Class cls_Hotkey
         'if we are using any of Numpad: 1,2,3,4,5,6,7,8,9,0, then register special key number for them, so that they don't interfere with normal key number.
         Select Case triggerKey
             Case "1", "2", "3", "4", "5", "6", "7", "8", "9", "0"
-                RegisterHotKey(sourceForm.Handle, hotkeyID + 10, ModReg, CInt(Val(triggerKey) + 96)) 'for Numpad key add 96 to the digit
+                RegisterHotKey(sourceForm.Handle, hotkeyID + 10, ModReg, CInt(Val(triggerKey) + Keys.NumPad0))
         End Select
 
         '========================REGISTER SPECIAL KEY HOTKEYS==================================================
         Select Case triggerKey
             Case "+"
-                RegisterHotKey(sourceForm.Handle, hotkeyID + 10, ModReg, 107) 'numpad addition keycode 
+                RegisterHotKey(sourceForm.Handle, hotkeyID + 10, ModReg, Keys.Add)
             Case "-"
-                RegisterHotKey(sourceForm.Handle, hotkeyID + 10, ModReg, 109) 'numpad subtraction keycode
+                RegisterHotKey(sourceForm.Handle, hotkeyID + 10, ModReg, Keys.Subtract)
             Case "Backspace"
-                RegisterHotKey(sourceForm.Handle, hotkeyID + 10, ModReg, 8)
+                RegisterHotKey(sourceForm.Handle, hotkeyID + 10, ModReg, Keys.Back)
             Case "Enter"
-                RegisterHotKey(sourceForm.Handle, hotkeyID + 10, ModReg, 13)
+                RegisterHotKey(sourceForm.Handle, hotkeyID + 10, ModReg, Keys.Enter)
             Case "Up Arrow"
-                RegisterHotKey(sourceForm.Handle, hotkeyID + 10, ModReg, 38)
+                RegisterHotKey(sourceForm.Handle, hotkeyID + 10, ModReg, Keys.Up)
             Case "Down Arrow"
-                RegisterHotKey(sourceForm.Handle, hotkeyID + 10, ModReg, 40)
+                RegisterHotKey(sourceForm.Handle, hotkeyID + 10, ModReg, Keys.Down)
             Case "Left Arrow"
-                RegisterHotKey(sourceForm.Handle, hotkeyID + 10, ModReg, 37)
+                RegisterHotKey(sourceForm.Handle, hotkeyID + 10, ModReg, Keys.Left)
             Case "Right Arrow"
-                RegisterHotKey(sourceForm.Handle, hotkeyID + 10, ModReg, 39)
+                RegisterHotKey(sourceForm.Handle, hotkeyID + 10, ModReg, Keys.Right)
         End Select
 
         '========================REGISTER LETTER AND NUMBER HOTKEY SET ==================================================

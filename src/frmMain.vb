@@ -59,9 +59,9 @@ Public Class frmMain
     ' - handle any values passed in to this function
     Protected Overrides Sub WndProc(ByRef m As System.Windows.Forms.Message)
 
-        ' &H312 is WM_HOTKEY, and WParam carries the id the hotkey was registered with. The
-        ' message still goes on to the base WndProc.
-        If m.Msg = &H312 Then
+        ' WParam carries the id the hotkey was registered with. The message still goes on to the
+        ' base WndProc.
+        If m.Msg = cls_Hotkey.WM_HOTKEY Then
             handleHotKeyEvent(m.WParam)
         End If
 
