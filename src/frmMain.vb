@@ -267,8 +267,7 @@ Public Class frmMain
 
         CMsgbox("Privacy Keys Pro - Online Help", False, False, True, "You will now be forwarded to our Step By Step page at support.example/stepbystep")
         If MsgboxResponse = "OK" Then
-            Dim wurlToGo As String = strWebSupportURL
-            OpenWebPage(wurlToGo)
+            OpenWebPage(strWebSupportURL)
         End If
 
     End Sub

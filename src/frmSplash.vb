@@ -119,8 +119,7 @@ Public Class frmSplash
     Private Sub btnBuyItNow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBuyItNow.Click
         CMsgbox("Privacy Keys Pro - Online Purchase", False, False, True, "You will now be forwarded to our Purchase Page at shop.example/buyitnow")
         If MsgboxResponse = "OK" Then
-            Dim strWeb As String = strWebPurchaseURL
-            OpenWebPage(strWeb)
+            OpenWebPage(strWebPurchaseURL)
         End If
 
     End Sub

@@ -6,8 +6,6 @@ Module mod_HideListFunctions
 
         Dim lvi(5) As String
 
-        Dim ProcessCounter As Integer = 0
-
         ' A shortcut is first resolved to its target so that the .EXE check below applies to the
         ' real program.
         If UCase(Right(DroppedItem, 4)) = ".LNK" Then
@@ -131,9 +129,7 @@ Module mod_HideListFunctions
         End If
         If ofd.ShowDialog <> System.Windows.Forms.DialogResult.OK Then Exit Sub
 
-        Dim ProgramToAdd As String = ofd.FileName
-
-        AddProgramToMyList(ProgramToAdd)
+        AddProgramToMyList(ofd.FileName)
 
     End Sub
 
@@ -259,7 +255,7 @@ Module mod_HideListFunctions
             folder = shell.NameSpace(Path.GetDirectoryName(LNKPath))
             item = folder.Items().Item(Path.GetFileName(LNKPath))
             link = item.GetLink
-            If link.Target.Path.ToString IsNot Nothing Then LNKPath = link.Target.Path.ToString
+            If link.Target.Path IsNot Nothing Then LNKPath = link.Target.Path
 
         Catch exUnauth As UnauthorizedAccessException
 
